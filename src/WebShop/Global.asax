@@ -1,0 +1,1 @@
+<%@ Application Inherits="WebShop.Global_asax" %>
