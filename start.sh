@@ -12,7 +12,7 @@ su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='webshop'\"" | 
 su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname='webshop'\"" | grep -q 1 ||
     su postgres -c "createdb -O webshop webshop"
 cd - >/dev/null
-PGPASSWORD=webshop psql -q -h 127.0.0.1 -U webshop -d webshop -f src/WebShop/App_Data/webshop.sql
+PGPASSWORD=webshop PGOPTIONS="-c client_min_messages=warning" psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U webshop -d webshop -f src/WebShop/App_Data/webshop.sql
 
 pkill -f fastcgi-mono-server4 || true
 nginx -p "$PWD/" -c "$PWD/nginx.conf" -s stop 2>/dev/null || true
