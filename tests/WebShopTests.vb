@@ -24,11 +24,11 @@ Public Class WebShopTests
         Return klient.PostAsync("nyBruger.aspx", New FormUrlEncodedContent(felter)).Result
     End Function
 
-    Private Shared Function kundeNavne(ByVal brugernavn As String) As List(Of String)
+    Private Shared Function kundeFelt(ByVal brugernavn As String, Optional ByVal kolonne As String = "kundeNavn") As List(Of String)
         Dim navne As New List(Of String)
         Using forbindelse As New NpgsqlConnection("Host=127.0.0.1;Database=webshop;Username=webshop;Password=webshop")
             forbindelse.Open()
-            Using kommando As New NpgsqlCommand("SELECT kundeNavn FROM kunde WHERE kundeBrugernavn = @brugernavn", forbindelse)
+            Using kommando As New NpgsqlCommand("SELECT " & kolonne & " FROM kunde WHERE kundeBrugernavn = @brugernavn", forbindelse)
                 kommando.Parameters.AddWithValue("brugernavn", brugernavn)
                 Using laeser As NpgsqlDataReader = kommando.ExecuteReader()
                     While laeser.Read()
@@ -47,18 +47,28 @@ Public Class WebShopTests
 
         Assert.Equal(HttpStatusCode.Found, svar.StatusCode)
         Assert.EndsWith("default.aspx", svar.Headers.Location.OriginalString)
-        Assert.Equal({"Anne O'Hara"}, kundeNavne(brugernavn))
+        Assert.Equal({"Anne O'Hara"}, kundeFelt(brugernavn))
+        'Only a salt and the PBKDF2 hash of the password are stored
+        Dim gemt As Byte() = Convert.FromBase64String(kundeFelt(brugernavn, "kundeKodeord").Single())
+        Assert.Equal(gemt.Skip(16), New System.Security.Cryptography.Rfc2898DeriveBytes("hemmelig", gemt.Take(16).ToArray(), 10000).GetBytes(20))
+
+        'The validators hold on the server too: an empty name adds no row
+        brugernavn = "tom-" & Guid.NewGuid().ToString("N")
+        Assert.Equal(HttpStatusCode.OK, opretBruger(nyKlient(False), "", brugernavn).StatusCode)
+        Assert.Empty(kundeFelt(brugernavn))
     End Sub
 
     <Fact>
     Public Sub TakenUsernameIsRefusedAndAddsNoRow()
-        Dim brugernavn As String = "kunde-" & Guid.NewGuid().ToString("N")
+        Dim brugernavn As String = "kunde<3-" & Guid.NewGuid().ToString("N")
         opretBruger(nyKlient(), "Første", brugernavn)
         Dim svar As HttpResponseMessage = opretBruger(nyKlient(False), "Anden", brugernavn)
 
         Assert.Equal(HttpStatusCode.OK, svar.StatusCode)
-        Assert.Contains("er allerede taget", find(svar.Content.ReadAsStringAsync().Result, "<span id=""lblBesked"">(.*?)</span>"))
-        Assert.Equal({"Første"}, kundeNavne(brugernavn))
+        Dim side As String = svar.Content.ReadAsStringAsync().Result
+        Assert.Contains("er allerede taget", find(side, "<span id=""lblBesked"">(.*?)</span>"))
+        Assert.Contains("'kunde&lt;3-", side)
+        Assert.Equal({"Første"}, kundeFelt(brugernavn))
     End Sub
 
     <Fact>
