@@ -25,19 +25,19 @@ Public Class WebShopTests
     End Function
 
     Private Shared Function kundeFelt(ByVal brugernavn As String, Optional ByVal kolonne As String = "kundeNavn") As List(Of String)
-        Dim navne As New List(Of String)
+        Dim vaerdier As New List(Of String)
         Using forbindelse As New NpgsqlConnection("Host=127.0.0.1;Database=webshop;Username=webshop;Password=webshop")
             forbindelse.Open()
             Using kommando As New NpgsqlCommand("SELECT " & kolonne & " FROM kunde WHERE kundeBrugernavn = @brugernavn", forbindelse)
                 kommando.Parameters.AddWithValue("brugernavn", brugernavn)
                 Using laeser As NpgsqlDataReader = kommando.ExecuteReader()
                     While laeser.Read()
-                        navne.Add(laeser.GetString(0))
+                        vaerdier.Add(laeser.GetString(0))
                     End While
                 End Using
             End Using
         End Using
-        Return navne
+        Return vaerdier
     End Function
 
     <Fact>
